@@ -415,6 +415,14 @@ Public Class frmMain
         ' Leaving the label always sets left click mode, whatever mode was active before.
         Stato = 1
     End Sub
+    Private Sub lblInfo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' The offset keeps the window where it is relative to the pointer; it takes off the 28
+        ' that lblInfo_MouseMove adds.
+        If (e.Button = System.Windows.Forms.MouseButtons.Left) Then
+            mouseOffset = New Point(Me.Left - MousePosition.X, Me.Top - MousePosition.Y - 28)
+            isMouseDown = True
+        End If
+    End Sub
     Private Sub lblInfo_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblInfo.MouseMove
         ' While the left button is held on the label, the form follows the pointer, shifted by
         ' mouseOffset.

@@ -1,0 +1,78 @@
+Imports System.Threading
+Imports Microsoft.Win32
+Imports NoClick_2._0b03.My
+
+' Starts NoClick once for all the tests as its own start does (My.Application: the splash
+' screen, then frmMain), on a thread of its own, and runs the tests' steps on that thread.
+Friend Module App
+    Public Main As frmMain
+    Public Splash As SplashScreen
+    Public AtStart As Long()
+    ' A window of the tests' own, where the clicks land: each press and release is noted.
+    Public Target As Form
+    Public Events As New List(Of String)
+    Public ReadOnly Neutral As New Point(20, 1000)
+
+    Sub Start()
+        If Main IsNot Nothing Then Return
+        Registry.SetValue(RegPath, "xForm", 100000)
+        Registry.SetValue(RegPath, "yForm", -1)
+        Registry.SetValue(RegPath, "ClickTime", 4)
+        Dim ui As New Thread(Sub() MyProject.Application.Run(New String() {}))
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        ' The toolbar is shown once the splash screen has gone.
+        Do Until Main IsNot Nothing AndAlso Main.Visible AndAlso Not Splash.Visible
+            Thread.Sleep(100)
+            If Splash Is Nothing Then Splash = Application.OpenForms.OfType(Of SplashScreen).FirstOrDefault()
+            Main = Application.OpenForms.OfType(Of frmMain).FirstOrDefault()
+        Loop
+        Thread.Sleep(500)
+        AtStart = Run(Function() New Long() {Main.Left, Main.Top, ClickTime})
+        Run(Sub()
+                Target = New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(200, 200, 400, 300)}
+                AddHandler Target.MouseDown, Sub(s, e) Events.Add(String.Format("down {0}{1} {2},{3}", e.Button, e.Clicks, e.X, e.Y))
+                AddHandler Target.MouseUp, Sub(s, e) Events.Add(String.Format("up {0} {1},{2}", e.Button, e.X, e.Y))
+                Target.Show()
+            End Sub)
+    End Sub
+
+    ' Each test starts from here: the pointer out of the way, state 1 and a short rest.
+    Sub Fresh()
+        Start()
+        MoveTo(Neutral)
+        Run(Sub()
+                modMain.Reset()
+                ClickTime = 3
+                Events.Clear()
+            End Sub)
+    End Sub
+
+    Function Run(Of T)(ByVal f As Func(Of T)) As T
+        Return Main.Invoke(f)
+    End Function
+
+    Sub Run(ByVal a As Action)
+        Main.Invoke(a)
+    End Sub
+
+    ' The pointer goes to p as a user's move takes it there; tmrMove sees it within 50 ms.
+    Sub MoveTo(ByVal p As Point)
+        Run(Sub() Cursor.Position = p)
+        Thread.Sleep(150)
+    End Sub
+
+    Function Centre(ByVal c As Control) As Point
+        Return Run(Function() c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2)))
+    End Function
+
+    ' A point of the target window, x and y from its client area's corner.
+    Function InTarget(ByVal x As Integer, ByVal y As Integer) As Point
+        Return Run(Function() Target.PointToScreen(New Point(x, y)))
+    End Function
+
+    Function Seen() As String
+        Return Run(Function() String.Join(" | ", Events))
+    End Function
+End Module
