@@ -38,11 +38,13 @@ Friend Module App
             End Sub)
     End Sub
 
-    ' Each test starts from here: the pointer out of the way, state 1 and a short rest.
+    ' Each test starts from here: the toolbar in view, the pointer out of the way, state 1 and
+    ' a short rest.
     Sub Fresh()
         Start()
         MoveTo(Neutral)
         Run(Sub()
+                Main.Location = New Point(700, 600)
                 modMain.Reset()
                 ClickTime = 3
                 Events.Clear()
@@ -57,9 +59,10 @@ Friend Module App
         Main.Invoke(a)
     End Sub
 
-    ' The pointer goes to p as a user's move takes it there; tmrMove sees it within 50 ms.
+    ' The pointer goes to p as a user's move takes it there (xdotool's motion, which raises
+    ' MouseEnter where a warp doesn't); tmrMove sees it within 50 ms.
     Sub MoveTo(ByVal p As Point)
-        Run(Sub() Cursor.Position = p)
+        Process.Start("xdotool", String.Format("mousemove {0} {1}", p.X, p.Y)).WaitForExit()
         Thread.Sleep(150)
     End Sub
 

@@ -1,4 +1,5 @@
 Imports System.Threading
+Imports Microsoft.Win32
 Imports NoClick_2._0b03.My
 
 Public Class JobTests
@@ -19,6 +20,172 @@ Public Class JobTests
         Thread.Sleep(800)
         Assert.Equal("down Left1 30,20 | up Left 30,20", Seen())
         Assert.Equal("Attivo", Run(Function() Main.lblInfo.Text))
+    End Sub
+
+    <Fact> Public Sub RightClickModeClicksRightThenGoesBackToLeft()
+        Fresh()
+        Run(Sub() Main.cmdDx.PerformClick())
+        MoveTo(InTarget(30, 20))
+        Thread.Sleep(800)
+        Assert.Equal("down Right1 30,20 | up Right 30,20", Seen())
+        Assert.Equal(1, Stato)
+    End Sub
+
+    <Fact> Public Sub DoubleClickModeClicksTwiceThenGoesBackToLeft()
+        Fresh()
+        Run(Sub() Main.cmdDoppio.PerformClick())
+        MoveTo(InTarget(30, 20))
+        Thread.Sleep(800)
+        Assert.Equal("down Left1 30,20 | up Left 30,20 | down Left2 30,20 | up Left 30,20", Seen())
+        Assert.Equal(1, Stato)
+    End Sub
+
+    <Fact> Public Sub MoveModeClicksThenPressesAndReleasesAfterRests()
+        Fresh()
+        Run(Sub()
+                ClickTime = 8
+                Main.cmdMove.PerformClick()
+            End Sub)
+        MoveTo(InTarget(10, 10))
+        Thread.Sleep(1000)
+        ' State 7 clicked and switched tmrMain off: nothing more until the pointer moves.
+        Thread.Sleep(1000)
+        Assert.Equal("down Left1 10,10 | up Left 10,10", Seen())
+        Assert.Equal(5, Stato)
+        ' The press comes after 0.8 s of rest; a move before the next 0.8 s drags.
+        MoveTo(InTarget(50, 40))
+        Thread.Sleep(1000)
+        MoveTo(InTarget(150, 90))
+        Thread.Sleep(1200)
+        Assert.Equal("down Left1 10,10 | up Left 10,10 | down Left1 50,40 | up Left 150,90", Seen())
+        Assert.Equal(1, Stato)
+    End Sub
+
+    <Fact> Public Sub PauseSendsNothingAndRestingOnStartThenLeavingStarts()
+        Fresh()
+        Run(Sub() Main.cmdStop.PerformClick())
+        Assert.Equal("Programma in pausa", Run(Function() Main.lblInfo.Text))
+        MoveTo(InTarget(10, 10))
+        MoveTo(InTarget(30, 20))
+        Thread.Sleep(800)
+        Assert.Equal("", Seen())
+        ' Right after the pause, cmdStart is under the pointer: a rest there arms nothing.
+        MoveTo(Centre(Main.cmdStart))
+        Thread.Sleep(1300)
+        MoveTo(InTarget(30, 20))
+        Assert.Equal(0, Stato)
+        MoveTo(Centre(Main.cmdStart))
+        Thread.Sleep(1300)
+        Assert.Equal("Spostare il mouse per avviare NoClick", Run(Function() Main.lblInfo.Text))
+        MoveTo(InTarget(30, 20))
+        Assert.Equal(1, Stato)
+        Assert.True(Run(Function() Main.cmdStop.Visible))
+        Thread.Sleep(800)
+        Assert.Equal("down Left1 30,20 | up Left 30,20", Seen())
+    End Sub
+
+    <Fact> Public Sub EachButtonAndIconShowsItsTextWhileThePointerIsOnIt()
+        Fresh()
+        Run(Sub() ClickTime = 100)
+        Dim texts As New Dictionary(Of Control, String) From {
+            {Main.cmdStop, "Pausa"}, {Main.cmdDx, "Tasto destro"}, {Main.cmdDoppio, "Doppio click"},
+            {Main.cmdMove, "Sposta / Seleziona"}, {Main.cmdOpzioni, "Opzioni"}, {Main.picInfo, "Informazioni"},
+            {Main.picHelp, "Help"}, {Main.picEnd, "Chiudi NoClick"}, {Main.picVia, "Sposta rapidamente NoClick"}}
+        For Each pair In texts
+            MoveTo(Centre(pair.Key))
+            Thread.Sleep(700)
+            Assert.Equal(pair.Value, Run(Function() Main.lblInfo.Text))
+        Next
+        MoveTo(Neutral)
+        Thread.Sleep(300)
+        Assert.Equal("Attivo", Run(Function() Main.lblInfo.Text))
+    End Sub
+
+    <Fact> Public Sub QuickMoveGoesToTheMarginsAndBack()
+        Fresh()
+        Run(Sub()
+                xFormMove = 700
+                yFormMove = 40
+                AutoMove = False
+            End Sub)
+        Dim home = Run(Function() Main.Location)
+        MoveTo(Centre(Main.picVia))
+        Thread.Sleep(800)
+        Assert.Equal(New Point(700, 40), Run(Function() Main.Location))
+        Assert.Equal(1, Run(Function() Main.picVia.Tag))
+        MoveTo(Centre(Main.picVia))
+        Thread.Sleep(800)
+        Assert.Equal(home, Run(Function() Main.Location))
+        Assert.Equal(0, Run(Function() Main.picVia.Tag))
+    End Sub
+
+    <Fact> Public Sub RestingOnTheLabelDragsTheToolbar()
+        Fresh()
+        Dim before = Run(Function() Main.Location)
+        Dim p = Centre(Main.lblInfo)
+        MoveTo(p)
+        Thread.Sleep(700)
+        Assert.Equal(11, Stato)
+        MoveTo(p + New Size(40, 30))
+        Thread.Sleep(700)
+        Assert.Equal(before + New Size(40, 30), Run(Function() Main.Location))
+        Assert.Equal(1, Stato)
+    End Sub
+
+    <Fact> Public Sub SettingsShowAndStoreTheValuesAndCancelKeepsThem()
+        Fresh()
+        Run(Sub()
+                AutoMoveTime = 10
+                xFormMove = 100
+            End Sub)
+        Dim dialog = OpenSettings()
+        Assert.Equal({"3", "10", "100"}, Run(Function() {dialog.txtClickTime.Text, dialog.txtAutoMove.Text, dialog.txtMargineX.Text}))
+        Run(Sub()
+                dialog.txtClickTime.Text = "7"
+                dialog.txtAutoMove.Text = ""
+                dialog.txtMargineX.Text = "50"
+                dialog.chkTop.Checked = True
+                dialog.chkStartWithWin.Checked = True
+                dialog.OK_Button.PerformClick()
+            End Sub)
+        Assert.Equal(New Long() {7, 10, 50, 0}, Run(Function() New Long() {ClickTime, AutoMoveTime, xFormMove, Main.Top}))
+        Dim runKey = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
+        Assert.EndsWith("\NoClick.exe", Registry.GetValue(runKey, "NoClick", Nothing))
+        dialog = OpenSettings()
+        Run(Sub()
+                dialog.txtClickTime.Text = "9"
+                dialog.Cancel_Button.PerformClick()
+            End Sub)
+        Assert.Equal(7, ClickTime)
+        dialog = OpenSettings()
+        Run(Sub()
+                dialog.chkStartWithWin.Checked = False
+                dialog.OK_Button.PerformClick()
+            End Sub)
+        Assert.Null(Registry.GetValue(runKey, "NoClick", Nothing))
+    End Sub
+
+    ' cmdOpzioni opens the dialog modally, so the click is posted and the dialog waited for.
+    Private Function OpenSettings() As frmSettings
+        Main.BeginInvoke(New Action(Sub() Main.cmdOpzioni.PerformClick()))
+        Dim dialog = Run(Function() MyProject.Forms.frmSettings)
+        Do Until Run(Function() dialog.Visible)
+            Thread.Sleep(100)
+        Loop
+        Return dialog
+    End Function
+
+    <Fact> Public Sub InformationSaysWhenTheSiteCannotBeOpened()
+        Fresh()
+        MoveTo(Centre(Main.picInfo))
+        Dim box As Form = Nothing
+        Do Until box IsNot Nothing
+            Thread.Sleep(100)
+            box = Run(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm"))
+        Loop
+        Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
+        Run(Sub() box.Close())
+        Assert.Equal("Impossibile accedere al sito http://noclick.example", text)
     End Sub
 
 End Class
