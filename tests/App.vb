@@ -75,6 +75,20 @@ Friend Module App
         Return Run(Function() Target.PointToScreen(New Point(x, y)))
     End Function
 
+    ' cmdOpzioni opens the dialog modally, so the click is posted and the dialog waited for. A
+    ' dialog closed just before leaves its modal loop only at a later message: that comes first.
+    Function OpenSettings() As frmSettings
+        Dim dialog = Run(Function() MyProject.Forms.frmSettings)
+        Do While Run(Function() dialog.Modal)
+            Thread.Sleep(50)
+        Loop
+        Main.BeginInvoke(New Action(Sub() Main.cmdOpzioni.PerformClick()))
+        Do Until Run(Function() dialog.Visible)
+            Thread.Sleep(50)
+        Loop
+        Return dialog
+    End Function
+
     Function Seen() As String
         Return Run(Function() String.Join(" | ", Events))
     End Function

@@ -165,16 +165,6 @@ Public Class JobTests
         Assert.Null(Registry.GetValue(runKey, "NoClick", Nothing))
     End Sub
 
-    ' cmdOpzioni opens the dialog modally, so the click is posted and the dialog waited for.
-    Private Function OpenSettings() As frmSettings
-        Main.BeginInvoke(New Action(Sub() Main.cmdOpzioni.PerformClick()))
-        Dim dialog = Run(Function() MyProject.Forms.frmSettings)
-        Do Until Run(Function() dialog.Visible)
-            Thread.Sleep(100)
-        Loop
-        Return dialog
-    End Function
-
     <Fact> Public Sub InformationSaysWhenTheSiteCannotBeOpened()
         Fresh()
         MoveTo(Centre(Main.picInfo))
@@ -186,6 +176,43 @@ Public Class JobTests
         Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
         Run(Sub() box.Close())
         Assert.Equal("Impossibile accedere al sito http://noclick.example", text)
+    End Sub
+
+    <Fact> Public Sub CloseSavesTheSettingsAndTheNextStartRestoresThem()
+        Fresh()
+        ' The toolbar of the tests pauses, so that it sends nothing while another NoClick runs.
+        Run(Sub() Main.cmdStop.PerformClick())
+        ' Flushed at once: Mono writes a changed key to disk only some seconds later.
+        Using key = Registry.CurrentUser.CreateSubKey("Software\NoClick")
+            key.SetValue("xForm", 300)
+            key.SetValue("yForm", 800)
+            key.SetValue("ClickTime", 200)
+            key.Flush()
+        End Using
+        Dim exe = """" & GetType(frmMain).Assembly.Location & """"
+        Dim other = Process.Start("mono", exe)
+        Try
+            Thread.Sleep(7000)
+            ' Dragged by its label from (300, 800) to (350, 840), then closed by picEnd.
+            MoveTo(New Point(320, 810))
+            Run(Sub() mouse_event(MOUSEEVENTF_LEFTDOWN, 0, 0, 0, 0))
+            MoveTo(New Point(370, 850))
+            Run(Sub() mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0))
+            Dim closeAt = New Point(350 + 2 + 249 + 7, 840 + 2 + 1 + 7)
+            MoveTo(closeAt)
+            Run(Sub() mouse_event(MOUSEEVENTF_LEFTDOWN Or MOUSEEVENTF_LEFTUP, 0, 0, 0, 0))
+            Assert.True(other.WaitForExit(10000))
+            ' Started again, it stands where it was closed (this process keeps its own copy of the
+            ' registry): the same click closes it.
+            other = Process.Start("mono", exe)
+            Thread.Sleep(7000)
+            MoveTo(closeAt + New Size(1, 1))
+            Run(Sub() mouse_event(MOUSEEVENTF_LEFTDOWN Or MOUSEEVENTF_LEFTUP, 0, 0, 0, 0))
+            Assert.True(other.WaitForExit(10000))
+        Finally
+            If Not other.HasExited Then other.Kill()
+            Run(Sub() Main.cmdStart.PerformClick())
+        End Try
     End Sub
 
 End Class
