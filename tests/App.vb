@@ -23,11 +23,11 @@ Friend Module App
         ui.IsBackground = True
         ui.Start()
         ' The toolbar is shown once the splash screen has gone.
-        Do Until Main IsNot Nothing AndAlso Main.Visible AndAlso Not Splash.Visible
-            Thread.Sleep(100)
-            If Splash Is Nothing Then Splash = Application.OpenForms.OfType(Of SplashScreen).FirstOrDefault()
-            Main = Application.OpenForms.OfType(Of frmMain).FirstOrDefault()
-        Loop
+        WaitFor(Function()
+                    If Splash Is Nothing Then Splash = Application.OpenForms.OfType(Of SplashScreen).FirstOrDefault()
+                    Main = Application.OpenForms.OfType(Of frmMain).FirstOrDefault()
+                    Return Main IsNot Nothing AndAlso Main.Visible AndAlso Splash IsNot Nothing AndAlso Not Splash.Visible
+                End Function)
         Thread.Sleep(500)
         AtStart = Run(Function() New Long() {Main.Left, Main.Top, ClickTime})
         Run(Sub()
@@ -79,14 +79,26 @@ Friend Module App
     ' dialog closed just before leaves its modal loop only at a later message: that comes first.
     Function OpenSettings() As frmSettings
         Dim dialog = Run(Function() MyProject.Forms.frmSettings)
-        Do While Run(Function() dialog.Modal)
-            Thread.Sleep(50)
-        Loop
+        WaitFor(Function() Not Run(Function() dialog.Modal))
         Main.BeginInvoke(New Action(Sub() Main.cmdOpzioni.PerformClick()))
-        Do Until Run(Function() dialog.Visible)
+        WaitFor(Function() Run(Function() dialog.Visible))
+        Return dialog
+    End Function
+
+    ' Waits at most 20 s, so that a broken job fails the test instead of stopping the run.
+    Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim limit = Date.Now.AddSeconds(20)
+        Do Until condition()
+            Assert.True(Date.Now < limit, "Waited in vain")
             Thread.Sleep(50)
         Loop
-        Return dialog
+    End Sub
+
+    ' The pointer moves to (x, y) of the target window and rests there: what the target saw.
+    Function RestAt(ByVal x As Integer, ByVal y As Integer, Optional ByVal ms As Integer = 800) As String
+        MoveTo(InTarget(x, y))
+        Thread.Sleep(ms)
+        Return Seen()
     End Function
 
     Function Seen() As String

@@ -15,28 +15,21 @@ Public Class JobTests
 
     <Fact> Public Sub RestAfterMoveClicksLeftOnce()
         Fresh()
-        MoveTo(InTarget(10, 10))
-        MoveTo(InTarget(30, 20))
-        Thread.Sleep(800)
-        Assert.Equal("down Left1 30,20 | up Left 30,20", Seen())
+        Assert.Equal("down Left1 30,20 | up Left 30,20", RestAt(30, 20))
         Assert.Equal("Attivo", Run(Function() Main.lblInfo.Text))
     End Sub
 
     <Fact> Public Sub RightClickModeClicksRightThenGoesBackToLeft()
         Fresh()
         Run(Sub() Main.cmdDx.PerformClick())
-        MoveTo(InTarget(30, 20))
-        Thread.Sleep(800)
-        Assert.Equal("down Right1 30,20 | up Right 30,20", Seen())
+        Assert.Equal("down Right1 30,20 | up Right 30,20", RestAt(30, 20))
         Assert.Equal(1, Stato)
     End Sub
 
     <Fact> Public Sub DoubleClickModeClicksTwiceThenGoesBackToLeft()
         Fresh()
         Run(Sub() Main.cmdDoppio.PerformClick())
-        MoveTo(InTarget(30, 20))
-        Thread.Sleep(800)
-        Assert.Equal("down Left1 30,20 | up Left 30,20 | down Left2 30,20 | up Left 30,20", Seen())
+        Assert.Equal("down Left1 30,20 | up Left 30,20 | down Left2 30,20 | up Left 30,20", RestAt(30, 20))
         Assert.Equal(1, Stato)
     End Sub
 
@@ -55,9 +48,7 @@ Public Class JobTests
         ' The press comes after 0.8 s of rest; a move before the next 0.8 s drags.
         MoveTo(InTarget(50, 40))
         Thread.Sleep(1000)
-        MoveTo(InTarget(150, 90))
-        Thread.Sleep(1200)
-        Assert.Equal("down Left1 10,10 | up Left 10,10 | down Left1 50,40 | up Left 150,90", Seen())
+        Assert.Equal("down Left1 10,10 | up Left 10,10 | down Left1 50,40 | up Left 150,90", RestAt(150, 90, 1200))
         Assert.Equal(1, Stato)
     End Sub
 
@@ -65,10 +56,7 @@ Public Class JobTests
         Fresh()
         Run(Sub() Main.cmdStop.PerformClick())
         Assert.Equal("Programma in pausa", Run(Function() Main.lblInfo.Text))
-        MoveTo(InTarget(10, 10))
-        MoveTo(InTarget(30, 20))
-        Thread.Sleep(800)
-        Assert.Equal("", Seen())
+        Assert.Equal("", RestAt(30, 20))
         ' Right after the pause, cmdStart is under the pointer: a rest there arms nothing.
         MoveTo(Centre(Main.cmdStart))
         Thread.Sleep(1300)
@@ -95,6 +83,7 @@ Public Class JobTests
             MoveTo(Centre(pair.Key))
             Thread.Sleep(700)
             Assert.Equal(pair.Value, Run(Function() Main.lblInfo.Text))
+            If TypeOf pair.Key Is PictureBox Then Assert.NotNull(Run(Function() DirectCast(pair.Key, PictureBox).Image))
         Next
         MoveTo(Neutral)
         Thread.Sleep(300)
@@ -169,10 +158,10 @@ Public Class JobTests
         Fresh()
         MoveTo(Centre(Main.picInfo))
         Dim box As Form = Nothing
-        Do Until box IsNot Nothing
-            Thread.Sleep(100)
-            box = Run(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm"))
-        Loop
+        WaitFor(Function()
+                    box = Run(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm"))
+                    Return box IsNot Nothing
+                End Function)
         Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
         Run(Sub() box.Close())
         Assert.Equal("Impossibile accedere al sito http://noclick.example", text)

@@ -9,9 +9,7 @@ Public Class RuleTests
                 ClickTime = 6
                 Stato = 4
             End Sub)
-        MoveTo(InTarget(30, 20))
-        Thread.Sleep(2500)
-        Assert.Equal("down Left1 30,20 | up Left 30,20 | down Left1 30,20 | up Left 30,20", Seen())
+        Assert.Equal("down Left1 30,20 | up Left 30,20 | down Left1 30,20 | up Left 30,20", RestAt(30, 20, 2500))
         Assert.Equal(1, Stato)
     End Sub
 
