@@ -1,7 +1,3 @@
-Imports System.Threading
-Imports Microsoft.Win32
-Imports NoClick_2._0b03.My
-
 ' Starts NoClick once for all the tests as its own start does (My.Application: the splash
 ' screen, then frmMain), on a thread of its own, and runs the tests' steps on that thread.
 Friend Module App

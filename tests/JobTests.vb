@@ -1,7 +1,3 @@
-Imports System.Threading
-Imports Microsoft.Win32
-Imports NoClick_2._0b03.My
-
 Public Class JobTests
 
     <Fact> Public Sub StartShowsSplashThenToolbarWithSavedSettings()

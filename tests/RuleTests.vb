@@ -1,6 +1,3 @@
-Imports System.Threading
-Imports Microsoft.Win32
-
 Public Class RuleTests
 
     <Fact> Public Sub SelectionClicksThenPressesThenReleasesAfterRestsInARow()

@@ -1,8 +1,6 @@
 ' Stand-in for DirectX 8 for Visual Basic's DirectInput (DxVBLibA), a Windows COM library that
 ' can't be had here. It holds only the members that modMain calls, and reads the mouse's movement
 ' from the real pointer position (Cursor.Position), so a move made by the user or by xdotool counts.
-Imports System.Drawing
-Imports System.Windows.Forms
 
 Namespace DxVBLibA
 
