@@ -81,6 +81,22 @@ Friend Module App
         Return dialog
     End Function
 
+    ' Sets the quick-move margins to (700, 40), with or without the return after a second, and
+    ' rests on the arrow, which clicks it: the toolbar goes there. Gives the place it left.
+    Function QuickMoveAway(ByVal comesBack As Boolean) As Point
+        Run(Sub()
+                xFormMove = 700
+                yFormMove = 40
+                AutoMove = comesBack
+                AutoMoveTime = 1
+            End Sub)
+        Dim home = Run(Function() Main.Location)
+        MoveTo(Centre(Main.picVia))
+        Thread.Sleep(800)
+        Assert.Equal(New Point(700, 40), Run(Function() Main.Location))
+        Return home
+    End Function
+
     ' Waits at most 20 s, so that a broken job fails the test instead of stopping the run.
     Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim limit = Date.Now.AddSeconds(20)

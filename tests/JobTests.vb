@@ -88,15 +88,7 @@ Public Class JobTests
 
     <Fact> Public Sub QuickMoveGoesToTheMarginsAndBack()
         Fresh()
-        Run(Sub()
-                xFormMove = 700
-                yFormMove = 40
-                AutoMove = False
-            End Sub)
-        Dim home = Run(Function() Main.Location)
-        MoveTo(Centre(Main.picVia))
-        Thread.Sleep(800)
-        Assert.Equal(New Point(700, 40), Run(Function() Main.Location))
+        Dim home = QuickMoveAway(False)
         Assert.Equal(1, Run(Function() Main.picVia.Tag))
         MoveTo(Centre(Main.picVia))
         Thread.Sleep(800)

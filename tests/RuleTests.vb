@@ -56,17 +56,8 @@ Public Class RuleTests
 
     <Fact> Public Sub QuickMoveComesBackByItselfAfterAutoMoveTime()
         Fresh()
-        Run(Sub()
-                xFormMove = 700
-                yFormMove = 40
-                AutoMove = True
-                AutoMoveTime = 1
-            End Sub)
-        Dim home = Run(Function() Main.Location)
-        MoveTo(Centre(Main.picVia))
-        Thread.Sleep(700)
-        Assert.Equal(New Point(700, 40), Run(Function() Main.Location))
-        Thread.Sleep(1300)
+        Dim home = QuickMoveAway(True)
+        Thread.Sleep(1200)
         Assert.Equal(home, Run(Function() Main.Location))
         Assert.Equal(0, Run(Function() Main.picVia.Tag))
     End Sub
