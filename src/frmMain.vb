@@ -234,6 +234,9 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdStart_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdStart.MouseLeave
+        ' Mono raises a stray leave right after the pause, with the pointer still on the button:
+        ' it counts for nothing.
+        If cmdStart.ClientRectangle.Contains(cmdStart.PointToClient(MousePosition)) Then Exit Sub
         lblInfo.Text = StatoInfo(Stato)
         ShowInfo = True
         tmrButton.Enabled = False

@@ -50,13 +50,13 @@ Public Class JobTests
 
     <Fact> Public Sub PauseSendsNothingAndRestingOnStartThenLeavingStarts()
         Fresh()
-        Run(Sub() Main.cmdStop.PerformClick())
+        ' A rest on Pausa clicks it; cmdStart then stands under the pointer, and staying there
+        ' well past a second arms nothing.
+        MoveTo(Centre(Main.cmdStop))
+        WaitFor(Function() Stato = 0)
         Assert.Equal("Programma in pausa", Run(Function() Main.lblInfo.Text))
+        Thread.Sleep(2500)
         Assert.Equal("", RestAt(30, 20))
-        ' Right after the pause, cmdStart is under the pointer: a rest there arms nothing.
-        MoveTo(Centre(Main.cmdStart))
-        Thread.Sleep(1300)
-        MoveTo(InTarget(30, 20))
         Assert.Equal(0, Stato)
         MoveTo(Centre(Main.cmdStart))
         Thread.Sleep(1300)
