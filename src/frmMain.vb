@@ -336,6 +336,7 @@ Public Class frmMain
             Me.Top = yForm
             picVia.Tag = 0
             picVia.Image = My.Resources.frecciaDown
+            tmrAutoMove.Enabled = False
         End If
     End Sub
 
@@ -411,12 +412,12 @@ Public Class frmMain
 
     Private Sub lblInfo_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblInfo.MouseEnter
         ' Resting on the label arms state 10. After the next still period the left button is
-        ' pressed, and state 11 releases it after the following one.
-        Stato = 10
+        ' pressed, and state 11 releases it after the following one. A pause (state 0) stays.
+        If Stato <> 0 Then Stato = 10
     End Sub
     Private Sub lblInfo_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblInfo.MouseLeave
-        ' Leaving the label always sets left click mode, whatever mode was active before.
-        Stato = 1
+        ' Leaving the label sets left click mode, whatever mode was active before, unless paused.
+        If Stato <> 0 Then Stato = 1
     End Sub
     Private Sub lblInfo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         ' The offset keeps the window where it is relative to the pointer; it takes off the 28

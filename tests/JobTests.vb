@@ -56,6 +56,8 @@ Public Class JobTests
         WaitFor(Function() Stato = 0)
         Assert.Equal("Programma in pausa", Run(Function() Main.lblInfo.Text))
         Thread.Sleep(2500)
+        ' Passing over the label keeps the pause.
+        MoveTo(Centre(Main.lblInfo))
         Assert.Equal("", RestAt(30, 20))
         Assert.Equal(0, Stato)
         MoveTo(Centre(Main.cmdStart))
@@ -140,7 +142,23 @@ Public Class JobTests
                 dialog.OK_Button.PerformClick()
             End Sub)
         Assert.Null(Registry.GetValue(runKey, "NoClick", Nothing))
+        ' A user who may not write HKEY_LOCAL_MACHINE (here nobody, 65534) unticks it: OK still
+        ' closes the dialog.
+        Registry.SetValue(runKey, "NoClick", "NoClick.exe")
+        dialog = OpenSettings()
+        Run(Sub()
+                dialog.chkStartWithWin.Checked = False
+                Assert.Equal(0, seteuid(65534))
+                Try
+                    dialog.OK_Button.PerformClick()
+                Finally
+                    seteuid(0)
+                End Try
+            End Sub)
+        Assert.False(Run(Function() dialog.Visible))
     End Sub
+
+    Declare Function seteuid Lib "libc" (ByVal uid As Integer) As Integer
 
     <Fact> Public Sub InformationSaysWhenTheSiteCannotBeOpened()
         Fresh()
