@@ -69,45 +69,43 @@ Public Class frmMain
                 Case 0  '// Nessuna Azione
                     tmrMain.Enabled = False
                 Case 1  '// Is Click
-                    ' mouse_event flags: 2 is left down, 4 left up, 8 right down and 16 right up;
-                    ' 6 sends left down and up in one call.
-                    mouse_event(6, 0, 0, 0, 0)
-                    mouse_event(4, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTDOWN Or MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     Reset()
                 Case 2  '// Is Dx
-                    mouse_event(8, 0, 0, 0, 0)
-                    mouse_event(16, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_RIGHTDOWN, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_RIGHTUP, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     Reset()
                 Case 3  '// Is Dclick
                     ' Two down/up pairs sent with no pause between them make the double click.
-                    mouse_event(2, 0, 0, 0, 0)
-                    mouse_event(4, 0, 0, 0, 0)
-                    mouse_event(2, 0, 0, 0, 0)
-                    mouse_event(4, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTDOWN, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTDOWN, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     Reset()
                 Case 4  '// Is Selection
-                    mouse_event(6, 0, 0, 0, 0)
-                    mouse_event(4, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTDOWN Or MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     ' Selection runs as a click, then a press (5), then a release (6). Tempo = 0
                     ' makes each step wait for a fresh still period.
                     Stato = 5
                     Tempo = 0
                 Case 5
-                    mouse_event(2, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTDOWN, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     Stato = 6
                     Tempo = 0
                 Case 6
-                    mouse_event(4, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     Reset()
                 Case 7
-                    mouse_event(6, 0, 0, 0, 0)
-                    mouse_event(4, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTDOWN Or MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     ' States 7, 8 and 10 switch tmrMain off after acting. tmrMove_Tick switches it
                     ' back on only when the pointer moves, so the next step needs a move followed
@@ -116,23 +114,23 @@ Public Class frmMain
                     Stato = 5
                     Tempo = 0
                 Case 8  '// Selection Down
-                    mouse_event(2, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTDOWN, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     tmrMain.Enabled = False
                     Stato = 6
                     Tempo = 0
                 Case 9  '// Selection Up
-                    mouse_event(4, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     Reset()
                 Case 10 '// Drag Down
-                    mouse_event(2, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTDOWN, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     tmrMain.Enabled = False
                     Stato = 11
                     Tempo = 0
                 Case 11 '// Drag Up
-                    mouse_event(4, 0, 0, 0, 0)
+                    mouse_event(MOUSEEVENTF_LEFTUP, 0, 0, 0, 0)
                     If Sound Then System.Media.SystemSounds.Beep.Play()
                     Reset()
             End Select
