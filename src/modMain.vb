@@ -103,11 +103,11 @@ Module modMain
         If Not val Is Nothing Then Sound = CBool(val)
         val = My.Computer.Registry.GetValue(RegPath, "Email", Nothing)
         If Not val Is Nothing Then
-            Email = CStr(val)
+            Email = val
         End If
         val = My.Computer.Registry.GetValue(RegPath, "WebSite", Nothing)
         If Not val Is Nothing Then
-            WebSite = CStr(val)
+            WebSite = val
         End If
     End Sub
 
@@ -150,7 +150,6 @@ Module modMain
     ''' timer running inside the loop.
     ''' </summary>
     Public Sub MainLoop()
-        Dim lSystemTime As Integer
         Do
             topoX.GetDeviceStateMouse(mouseX)
             If (mouseX.lX <> 0) Or (mouseX.lY <> 0) Then
