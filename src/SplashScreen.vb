@@ -5,7 +5,7 @@ Public NotInheritable Class SplashScreen
     'TRUE e passando il corretto SplashScreen
 
 
-    Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SplashScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Impostare il testo relativo alla finestra di dialogo tramite le informazioni dell'applicazione.
 
         If My.Application.Info.Title <> "" Then
